@@ -372,6 +372,18 @@ Public Class MainForm
         Me.lblTimer.Text = CurrentTaskDuration.ToString
     End Sub
 
+    ''' <summary>
+    ''' Where the countdown stands at zero, takes the active task's duration; then shows the time
+    ''' left as TaskTimer_Tick does. With no active task it stays at zero.
+    ''' </summary>
+    Private Sub SetTimerTime()
+        If CurrentTaskDuration.TotalSeconds = 0 AndAlso Me.CurrentActiveTask IsNot Nothing Then
+            CurrentTaskDuration = New TimeSpan(0, Me.CurrentActiveTask.Duration, 0)
+        End If
+
+        Me.lblTimer.Text = CurrentTaskDuration.ToString
+    End Sub
+
     Private Sub SwitchToNextTask()
         ' AndAlso keeps NextActiveTask from being read when no task is active.
         If Not Me.CurrentActiveTask Is Nothing AndAlso Not Me.NextActiveTask Is Nothing Then
