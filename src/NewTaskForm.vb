@@ -7,7 +7,8 @@ Public Class NewTaskForm
     Private Schedule As Schedule
 
     Public Sub New(ByVal OverloadedSchedule As Schedule)
-        MyBase.New(New Task)
+        ' Starts at the one minute that txtDuration shows by default, not at a refused 0.
+        MyBase.New(New Task With {.Duration = 1})
 
         Me.Text = "New Task"
         Schedule = OverloadedSchedule
@@ -19,11 +20,12 @@ Public Class NewTaskForm
         End Get
     End Property
 
-    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+    ''' <summary>
+    ''' Runs after TaskPropertiesForm.btnOK_Click, which sets OK only once both checks pass.
+    ''' </summary>
+    Private Sub AddNewTask(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If Me.DialogResult = Windows.Forms.DialogResult.OK Then
             Schedule.Tasks.Add(Me.Task)
         End If
-
-        MyBase.OnFormClosed(e)
     End Sub
 End Class

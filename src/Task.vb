@@ -20,7 +20,7 @@ Public Class Task
                 Item.Tag = Me
             End If
             Item.Text = Name
-            Item.SubItems(1).Text = Duration & " minutes"
+            Item.SubItems(1).Text = Duration & " min"
             Item.Font = New Font(Item.Font, If(IsActive, FontStyle.Bold, FontStyle.Regular))
             Return Item
         End Get

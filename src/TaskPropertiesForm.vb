@@ -24,7 +24,8 @@ Public Class TaskPropertiesForm
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' btnOK carries DialogResult.OK, so setting None keeps the dialog open for correction.
+        ' btnOK carries no DialogResult: only OK closes the dialog, so a refusal keeps it open for
+        ' correction. Mono closes a dialog as soon as any DialogResult other than None is set.
         If txtDuration.Text = "0" Or txtDuration.Text = "" Then
             RaiseEvent DurationTooShort()
             Me.DialogResult = Windows.Forms.DialogResult.None

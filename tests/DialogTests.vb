@@ -25,13 +25,16 @@ Public Class DialogTests
                            Dim Title As Func(Of String) = AnswerMsgBox(DialogResult.OK)
                            NewTask.btnOK.PerformClick()
                            Refused = Title()
+                       End Sub,
+                       Sub(Dialog)
+                           Dim NewTask As NewTaskForm = CType(Dialog, NewTaskForm)
                            NewTask.txtDuration.Text = "25"
                            NewTask.btnOK.PerformClick()
                        End Sub)
         Main.btnNewTask.PerformClick()
         Assert.Equal("Duration too short", Refused)
         Assert.Equal("A,Read", TaskNames(Main))
-        Assert.Equal("25 minutes", Main.lvTasks.Items(1).SubItems(1).Text)
+        Assert.Equal("25 min", Main.lvTasks.Items(1).SubItems(1).Text)
         Main.Close()
 
         Main = ReopenMainForm()

@@ -97,15 +97,17 @@ Public Class MainFormTests
         Dim Main As MainForm = OpenMainForm(NewSchedule("Day", "A:1", "B:2"))
         Main.lvTasks.Items(1).Selected = True
         Dim Titles As New List(Of String)
-        WhenModalOpens(Sub(Dialog)
+        Dim Refuse As Action(Of Form) = Sub(Dialog)
+                                            Dim Properties As TaskPropertiesForm = CType(Dialog, TaskPropertiesForm)
+                                            Properties.txtName.Text = {"B", "B", ""}(Titles.Count)
+                                            Properties.txtDuration.Text = {"0", "", "15"}(Titles.Count)
+                                            Dim Title As Func(Of String) = AnswerMsgBox(DialogResult.OK)
+                                            Properties.btnOK.PerformClick()
+                                            Titles.Add(Title())
+                                        End Sub
+        WhenModalOpens(Refuse, Refuse, Refuse,
+                       Sub(Dialog)
                            Dim Properties As TaskPropertiesForm = CType(Dialog, TaskPropertiesForm)
-                           For Each Entry As String() In {({"B", "0"}), ({"B", ""}), ({"", "15"})}
-                               Properties.txtName.Text = Entry(0)
-                               Properties.txtDuration.Text = Entry(1)
-                               Dim Title As Func(Of String) = AnswerMsgBox(DialogResult.OK)
-                               Properties.btnOK.PerformClick()
-                               Titles.Add(Title())
-                           Next
                            Properties.txtName.Text = "Break"
                            Properties.btnOK.PerformClick()
                        End Sub)
@@ -113,7 +115,7 @@ Public Class MainFormTests
 
         Assert.Equal({"Duration too short", "Duration too short", "No name given for task"}, Titles)
         Assert.Equal("Break", Main.lvTasks.Items(1).Text)
-        Assert.Equal("15 minutes", Main.lvTasks.Items(1).SubItems(1).Text)
+        Assert.Equal("15 min", Main.lvTasks.Items(1).SubItems(1).Text)
         Assert.Equal(15, Main.SelectedSchedule.Tasks(1).Duration)
         Main.Close()
     End Sub
@@ -168,7 +170,7 @@ Public Class MainFormTests
         Assert.Equal({"Home", "Work"}, Main.cbxSchedule.Items.Cast(Of Schedule).Select(Function(S) S.Name))
         Assert.Equal("Work", Main.SelectedSchedule.Name)
         Assert.Equal("Code,Mail", TaskNames(Main))
-        Assert.Equal("50 minutes", Main.lvTasks.Items(0).SubItems(1).Text)
+        Assert.Equal("50 min", Main.lvTasks.Items(0).SubItems(1).Text)
         Assert.Equal("Mail", Main.CurrentActiveTask.Name)
         Assert.Equal("00:10:00", Main.lblTimer.Text)
         Main.Close()

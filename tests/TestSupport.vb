@@ -54,19 +54,26 @@ Public Module TestSupport
     End Function
 
     ''' <summary>
-    ''' Runs Answer on the next modal form that opens (a MsgBox or a dialog), once it is up.
+    ''' Runs the steps, one each time the program waits for input, on the next modal form that opens
+    ''' (a MsgBox or a dialog) while it is the topmost. Steps left when that form closes are not run.
     ''' </summary>
-    Public Sub WhenModalOpens(ByVal Answer As Action(Of Form))
+    Public Sub WhenModalOpens(ByVal ParamArray Steps() As Action(Of Form))
         Dim FormsBefore As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+        Dim Opened As Form = Nothing
+        Dim StepsRun As Integer = 0
         Dim OnIdle As EventHandler = Nothing
         OnIdle = Sub()
-                     For Each Opened As Form In Application.OpenForms.Cast(Of Form).Except(FormsBefore)
-                         If Opened.Modal AndAlso Opened.Visible Then
-                             RemoveHandler Application.Idle, OnIdle
-                             Answer(Opened)
-                             Exit Sub
-                         End If
-                     Next
+                     If Opened Is Nothing Then
+                         Opened = Application.OpenForms.Cast(Of Form).Except(FormsBefore).FirstOrDefault(Function(F) F.Modal AndAlso F.Visible)
+                         If Opened Is Nothing Then Exit Sub
+                     End If
+                     If Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible) IsNot Opened Then Exit Sub
+                     If Not Opened.Visible OrElse StepsRun = Steps.Length Then
+                         RemoveHandler Application.Idle, OnIdle
+                         Exit Sub
+                     End If
+                     StepsRun += 1
+                     Steps(StepsRun - 1)(Opened)
                  End Sub
         AddHandler Application.Idle, OnIdle
     End Sub
