@@ -67,11 +67,11 @@ Public Module TestSupport
                          Opened = Application.OpenForms.Cast(Of Form).Except(FormsBefore).FirstOrDefault(Function(F) F.Modal AndAlso F.Visible)
                          If Opened Is Nothing Then Exit Sub
                      End If
-                     If Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible) IsNot Opened Then Exit Sub
                      If Not Opened.Visible OrElse StepsRun = Steps.Length Then
                          RemoveHandler Application.Idle, OnIdle
                          Exit Sub
                      End If
+                     If Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible) IsNot Opened Then Exit Sub
                      StepsRun += 1
                      Steps(StepsRun - 1)(Opened)
                  End Sub
