@@ -14,6 +14,7 @@ Public Class MainForm
     Private Sub btnOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOptions.Click
         Dim [OF] As New OptionsForm(Me.DataManager)
         [OF].ShowDialog()
+        [OF].Dispose()
     End Sub
 
     Private Sub btnNewTask_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewTask.Click
@@ -33,6 +34,7 @@ Public Class MainForm
     Private Sub btnScheduleSetup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScheduleSetup.Click
         Dim SSF As New ScheduleSetupForm(Me.DataManager)
         SSF.ShowDialog()
+        SSF.Dispose()
 
         Me.RefreshSchedulesDropdownList()
     End Sub
@@ -97,7 +99,15 @@ Public Class MainForm
 
         Me.RefreshTaskListView()
         Me.SetStartButtonStatus()
-
+        Me.SetTaskButtonsStatus()
+        ' Another schedule brings another active task, so its countdown starts anew. Rebinding the
+        ' same schedule after Schedule Setup keeps the countdown.
+        If SelectedSchedule IsNot Nothing AndAlso SelectedSchedule IsNot CountdownSchedule Then
+            CountdownSchedule = SelectedSchedule
+            CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+        End If
+        Me.SetActiveListItem()
+        SetTimerTime()
     End Sub
 
     Public ReadOnly Property SelectedSchedule() As Schedule
@@ -117,10 +127,11 @@ Public Class MainForm
 
             If PF.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Lvi = T.ListViewItem
-                ' An edited task restarts its countdown.
-                CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+                ' An edited active task restarts its countdown; another task leaves it running.
+                If T.IsActive Then CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
                 SetTimerTime()
             End If
+            PF.Dispose()
         Next
     End Sub
 
@@ -360,10 +371,21 @@ Public Class MainForm
     ''' </summary>
     Private CurrentTaskDuration As New TimeSpan(0, 0, 0, 0)
     ''' <summary>
+    ''' The schedule whose active task CurrentTaskDuration counts down.
+    ''' </summary>
+    Private CountdownSchedule As Schedule
+    ''' <summary>
     ''' Runs once per second (TaskTimer.Interval is 1000). On a zero tick the switch happens first,
     ''' and only then is one second subtracted.
     ''' </summary>
     Private Sub TaskTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskTimer.Tick
+        ' With no active task (all deleted, say) there is nothing to count down or switch to, and
+        ' Start/Stop may be disabled, so the timer stops itself.
+        If Me.CurrentActiveTask Is Nothing Then
+            Me.StopTimer()
+            Exit Sub
+        End If
+
         If CurrentTaskDuration.TotalSeconds = 0 Then
             SwitchToNextTask()
         End If
@@ -401,5 +423,6 @@ Public Class MainForm
     Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
         Dim AF As New AboutForm
         AF.ShowDialog()
+        AF.Dispose()
     End Sub
 End Class

@@ -26,7 +26,7 @@ Public Class TaskPropertiesForm
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' btnOK carries no DialogResult: only OK closes the dialog, so a refusal keeps it open for
         ' correction. Mono closes a dialog as soon as any DialogResult other than None is set.
-        If txtDuration.Text = "0" Or txtDuration.Text = "" Then
+        If Val(txtDuration.Text) = 0 Then
             RaiseEvent DurationTooShort()
             Me.DialogResult = Windows.Forms.DialogResult.None
         ElseIf txtName.Text = "" Then

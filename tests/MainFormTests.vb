@@ -39,11 +39,14 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub ChoosingAScheduleListsItsTasksAndOpensItAgainAtTheNextStart()
-        Dim Main As MainForm = OpenMainForm(NewSchedule("Home", "Dishes:5"), NewSchedule("Work", "Mail:10", "Code:50"))
-        Assert.Equal("Dishes", TaskNames(Main))
+        Dim Main As MainForm = OpenMainForm(NewSchedule("Home", "Dishes:5", "Laundry:3"), NewSchedule("Work", "Mail:10", "Code:50"))
+        Assert.Equal("Dishes,Laundry", TaskNames(Main))
+        Main.lvTasks.Items(1).Selected = True
 
         Main.cbxSchedule.SelectedIndex = 1
         Assert.Equal("Mail,Code", TaskNames(Main))
+        ' Nothing is selected in the new list, so Up has nothing to move.
+        Assert.False(Main.btnUp.Enabled)
         Main.Close()
 
         Main = ReopenMainForm()
