@@ -104,7 +104,7 @@ Public Class MainForm
         ' same schedule after Schedule Setup keeps the countdown.
         If SelectedSchedule IsNot Nothing AndAlso SelectedSchedule IsNot CountdownSchedule Then
             CountdownSchedule = SelectedSchedule
-            CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+            CurrentTaskDuration = TimeSpan.Zero
         End If
         Me.SetActiveListItem()
         SetTimerTime()
@@ -128,7 +128,7 @@ Public Class MainForm
             If PF.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Lvi = T.ListViewItem
                 ' An edited active task restarts its countdown; another task leaves it running.
-                If T.IsActive Then CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+                If T.IsActive Then CurrentTaskDuration = TimeSpan.Zero
                 SetTimerTime()
             End If
             PF.Dispose()
@@ -270,7 +270,7 @@ Public Class MainForm
             End If
 
             LVI = T.ListViewItem
-            CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+            CurrentTaskDuration = TimeSpan.Zero
         Next
         SetTimerTime()
     End Sub
@@ -287,7 +287,7 @@ Public Class MainForm
             NewActiveTask.IsActive = True
 
             LVI = T.ListViewItem
-            CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+            CurrentTaskDuration = TimeSpan.Zero
         Next
         SetTimerTime()
     End Sub
@@ -313,7 +313,7 @@ Public Class MainForm
                 T.IsActive = True
                 LVI = T.ListViewItem
 
-                CurrentTaskDuration = New TimeSpan(0, 0, 0, 0)
+                CurrentTaskDuration = TimeSpan.Zero
             End If
         End If
 
@@ -369,7 +369,7 @@ Public Class MainForm
     ''' Starts at zero so the first tick after Start moves to the next task. Every path that changes
     ''' the active task also resets this to zero before SetTimerTime runs.
     ''' </summary>
-    Private CurrentTaskDuration As New TimeSpan(0, 0, 0, 0)
+    Private CurrentTaskDuration As TimeSpan = TimeSpan.Zero
     ''' <summary>
     ''' The schedule whose active task CurrentTaskDuration counts down.
     ''' </summary>
