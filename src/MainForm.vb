@@ -213,16 +213,16 @@ Public Class MainForm
         Dim SelectedTask As Task = CType(LVSelectedItem.Tag, Task)
         ' The index comes from Tasks and is reused for the list view, so both must keep the same
         ' order. btnDown is disabled on the last item.
-        Dim i As Integer = Me.SelectedSchedule.Tasks.IndexOf(SelectedTask)
-        Dim z As Integer = i + 1
+        Dim OldIndex As Integer = Me.SelectedSchedule.Tasks.IndexOf(SelectedTask)
+        Dim NewIndex As Integer = OldIndex + 1
 
         Me.SelectedSchedule.Tasks.Remove(SelectedTask)
         Me.lvTasks.Items.Remove(LVSelectedItem)
 
-        ' Insert runs after Remove. With i = 2 of 4 items, 3 remain and inserting at 3 puts the
-        ' task last.
-        Me.SelectedSchedule.Tasks.Insert(z, SelectedTask)
-        Me.lvTasks.Items.Insert(z, LVSelectedItem)
+        ' Insert runs after Remove. With OldIndex = 2 of 4 items, 3 remain and inserting at 3 puts
+        ' the task last.
+        Me.SelectedSchedule.Tasks.Insert(NewIndex, SelectedTask)
+        Me.lvTasks.Items.Insert(NewIndex, LVSelectedItem)
 
         Me.btnStartStop.Focus()
     End Sub
@@ -231,15 +231,15 @@ Public Class MainForm
         Dim LVSelectedItem As ListViewItem = Me.lvTasks.SelectedItems(0)
 
         Dim SelectedTask As Task = CType(LVSelectedItem.Tag, Task)
-        ' btnUp is disabled on the first item, so z is never below zero.
-        Dim i As Integer = Me.SelectedSchedule.Tasks.IndexOf(SelectedTask)
-        Dim z As Integer = i - 1
+        ' btnUp is disabled on the first item, so NewIndex is never below zero.
+        Dim OldIndex As Integer = Me.SelectedSchedule.Tasks.IndexOf(SelectedTask)
+        Dim NewIndex As Integer = OldIndex - 1
 
         Me.SelectedSchedule.Tasks.Remove(SelectedTask)
         Me.lvTasks.Items.Remove(LVSelectedItem)
 
-        Me.SelectedSchedule.Tasks.Insert(z, SelectedTask)
-        Me.lvTasks.Items.Insert(z, LVSelectedItem)
+        Me.SelectedSchedule.Tasks.Insert(NewIndex, SelectedTask)
+        Me.lvTasks.Items.Insert(NewIndex, LVSelectedItem)
 
         Me.btnStartStop.Focus()
     End Sub
